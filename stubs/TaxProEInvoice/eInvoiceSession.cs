@@ -1,0 +1,31 @@
+// Stand-in for TaxProEInvoice.API, the GSP's client library for the GST e-invoice service, which no
+// registry serves: the session that Einvoice.exe fills, with only the members it uses.
+using System;
+
+namespace TaxProEInvoice.API
+{
+    public class eInvoiceSession
+    {
+        public eInvoiceApiSetting eInvApiSetting = new eInvoiceApiSetting();
+        public eInvoiceApiLoginDetails eInvApiLoginDetails = new eInvoiceApiLoginDetails();
+
+        public eInvoiceSession(bool keepLoginDetails, bool keepApiSetting)
+        {
+        }
+    }
+
+    /// <summary>The GSP's account and the service's addresses; settings only, nothing is called.</summary>
+    public class eInvoiceApiSetting
+    {
+        public string GSPName, AspUserId, AspPassword, client_id, client_secret;
+        public string AuthUrl, BaseUrl, CancelEwbUrl, EwbByIRN;
+    }
+
+    public class eInvoiceApiLoginDetails
+    {
+        public string GSTIN, UserName, Password;
+        /// <summary>Set by GetAuthTokenAsync; GenIRNAsync needs it until E_InvoiceTokenExp.</summary>
+        public string AuthToken;
+        public DateTime E_InvoiceTokenExp;
+    }
+}
