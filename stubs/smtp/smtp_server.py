@@ -34,7 +34,9 @@ context.set_ciphers("ALL:@SECLEVEL=0")
 
 
 def authenticator(server, session, envelope, mechanism, auth_data):
-    return AuthResult(success=auth_data.login.decode() == user and auth_data.password.decode() == password)
+    ok = auth_data.login.decode() == user and auth_data.password.decode() == password
+    # Not handled: the server itself answers a refused login with 535.
+    return AuthResult(success=ok, handled=False)
 
 
 controller = Controller(Mailbox(os.path.join(folder, "Maildir")), hostname="localhost", port=port,
