@@ -9,7 +9,8 @@ namespace TaxProEInvoice.API
         public eInvoiceApiSetting eInvApiSetting = new eInvoiceApiSetting();
         public eInvoiceApiLoginDetails eInvApiLoginDetails = new eInvoiceApiLoginDetails();
 
-        public eInvoiceSession(bool keepLoginDetails, bool keepApiSetting)
+        /// <summary>Takes the two switches that pDynaForm passes; the stand-in keeps the session in memory only.</summary>
+        public eInvoiceSession(bool switch1, bool switch2)
         {
         }
     }

@@ -59,6 +59,9 @@ Public Class Module1Tests
         Assert.False(ColumnExists("TranID", tbl))
         Assert.False(ColumnExists("EInv_IRN", tbl))
     End Sub
+End Class
+
+Public Class ReportJsonPreviewTests
 
     <Fact>
     Public Sub WriteJson_WritesANewFileAndLeavesAnExistingOne()
