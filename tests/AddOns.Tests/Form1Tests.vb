@@ -50,6 +50,23 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SaveQrCode_WithoutAnaQRmdb_KeepsTheWindowAndTheFiles()
+        Using f As Form1 = Upload("INV001.json", "29AAACA1234A1Z5"), d As New Dialogs
+            f.BtnSave.PerformClick()
+            Assert.True(f.Visible)
+            Assert.True(File.Exists(Folder & "\IRNV001.IRN.txt"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub No_ClosesTheWindow()
+        Using f As Form1 = Upload("a.js", "")
+            f.BtnNo.PerformClick()
+            Assert.True(f.IsDisposed)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("a.js", "29AAACA1234A1Z5")>
     <InlineData("INV001.json", "")>
