@@ -119,7 +119,7 @@ Public Class Form1
 
                 CreateEInvoiceIRN(vAspUserID, vAspUserPw, vGspName, vApiLoginUser, vApiLoginPw, vAuthUrl, vBaseUrl, vIrnFilePath, vJsonFilename, vAspGSTNo, vJsonPath, vIrnFileName)
                 ShowError()
-                MsgBox("IRN/QRCode successfully generated.", MsgBoxStyle.Information)
+                If CreatedIRN Then MsgBox("IRN/QRCode successfully generated.", MsgBoxStyle.Information)
             Else
 
                 MsgBox("EInvoice setup is not configure.")
@@ -157,7 +157,11 @@ Public Class Form1
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
 
         myProcess.Start()
+        ' The redirected output is drained, so the tool never blocks on a full pipe.
+        myProcess.BeginOutputReadLine()
+        myProcess.BeginErrorReadLine()
         myProcess.WaitForExit()
+        myProcess.Dispose()
         ' Uses the field vIrnFileName set in BtnYes_Click, not the IrnFileName parameter; Mid from
         ' 3 drops the first two characters, so "INV001.IRN" gives "QRV001.IRN.png".
         QRname = "QR" + Mid(vIrnFileName, 3, Len(vIrnFileName) - 2) + ".png"
@@ -175,12 +179,14 @@ Public Class Form1
             PBQrImage.Refresh()
 
             BtnSave.Visible = True
+            CreatedIRN = True
             MsgBox("IRN/QRCode is generated.", MsgBoxStyle.Information)
 
         Else
 
 
             BtnSave.Visible = False
+            CreatedIRN = False
             MsgBox("IRN/QRCode not generated.", MsgBoxStyle.Information)
         End If
 
@@ -202,6 +208,8 @@ Public Class Form1
         '---Get an image byte stream
         stream = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
         reader = New BinaryReader(stream)
+        ' Nothing is read from it; closing it releases the QR file.
+        reader.Close()
 
 
 
@@ -314,6 +322,7 @@ Public Class Form1
 
                 If QrFlag = True Then
                     flag = True
+                    CreatedIRN = True
                     MsgBox("Data save successfully", MsgBoxStyle.Information)
                     ''''DELETE FILE AFTER SAVE TO MDB'''
                     ifile = "IRN" + Mid(vIrnFileName, 3, ipos) + ".txt"
@@ -323,10 +332,12 @@ Public Class Form1
                     ifile = "ACD" + Mid(vIrnFileName, 3, ipos) + ".txt"
                     System.IO.File.Delete(vIrnFilePath + "\" + ifile)
                     ifile = "EWB" + Mid(vIrnFileName, 3, ipos) + ".txt"
-                    System.IO.File.Delete(vIrnFilePath + "\" + ifile + ".Ewb")
+                    System.IO.File.Delete(vIrnFilePath + "\" + ifile)
 
                     ifile = "QR" + Mid(vIrnFileName, 3, ipos) + ".png"
-                    System.IO.File.Delete(vIrnFilePath + "\" + ifile + ".png")
+                    ' The shown image holds the QR file open until it is disposed.
+                    PBQrImage.Image.Dispose()
+                    System.IO.File.Delete(vIrnFilePath + "\" + ifile)
 
 
                 Else
@@ -349,7 +360,6 @@ Public Class Form1
         Finally
             NewImageStream.Close()
             NewImageStream.Dispose()
-            CreatedIRN = True
         End Try
     End Sub
 

@@ -42,23 +42,22 @@ Module Module1
         Dim StrUTF8 As String
 
         ' The header position found in this decoded text is used as the byte offset into
-        ' oleFieldBytes.
-        Str = System.Text.Encoding.UTF7.GetString(oleFieldBytes)
+        ' oleFieldBytes, so each byte must become exactly one character.
+        Str = System.Text.Encoding.GetEncoding("iso-8859-1").GetString(oleFieldBytes)
         StrUTF8 = System.Text.Encoding.UTF8.GetString(oleFieldBytes)
 
         'Examine the first 300 characters for the header. Otherwise the whole binary will be converted into string 
         'which will take a long time to search in.
 
         Dim StringVal As String
-        ' Throws ArgumentOutOfRangeException when the decoded text is shorter than 300 characters.
-        StringVal = Str.Substring(0, 300)
+        ' A field shorter than 300 characters is searched whole.
+        StringVal = Str.Substring(0, Math.Min(300, Str.Length))
 
         'Search for the standard image headers in the string
         Dim StringIndexOf As Integer
         StringIndexOf = -1
 
-        ' Headers are tried in this order and the first type found wins, even if another type's
-        ' header appears earlier in the data.
+        ' The header that appears earliest in the data wins.
         If StringVal.IndexOf(BMPHeaderText) <> -1 Then
             StringIndexOf = StringVal.IndexOf(BMPHeaderText)
         ElseIf StringVal.IndexOf(JPGHeaderText) <> -1 Then
@@ -71,6 +70,9 @@ Module Module1
             StringIndexOf = StringVal.IndexOf(TIFHeaderText)
         Else : Throw New Exception("Unable to determine header size for the OLE Object")
         End If
+        For Each HeaderText In {JPGHeaderText, PNGHeaderText, GIFHeaderText, TIFHeaderText}
+            If StringVal.IndexOf(HeaderText) <> -1 And StringVal.IndexOf(HeaderText) < StringIndexOf Then StringIndexOf = StringVal.IndexOf(HeaderText)
+        Next
 
         If StringIndexOf = -1 Then
             Throw New Exception("Unable to determine header size for the OLE Object")

@@ -64,7 +64,7 @@ Public Class ReportEInvoice
                 Next
 
                 ShowError()
-                If CreatedIRN = True Then
+                If CreatedIRN = True And NotIrnDocNo = "" Then
                     MsgBox("IRN/QRCode is generated.", MsgBoxStyle.Information)
                 Else
                     If NotIrnDocNo <> "" Then
@@ -99,9 +99,9 @@ Public Class ReportEInvoice
         Dim procCommand As New System.Diagnostics.Process()
 
         procCommand.StartInfo.FileName = Application.StartupPath + "\" + "Einvoice.exe"
-        ' Arguments are joined with single spaces and no quotes, so any value containing a space
-        ' is split into extra arguments. vFileName is always empty here.
-        procCommand.StartInfo.Arguments = vAspUserID + " " + vAspUserPw + " " + vFileName + " " + vGspName + " " + vApiLoginUser + " " + vApiLoginPw + " " + vAuthUrl + " " + vBaseUrl + " " + vIrnFilePath
+        ' Each value is quoted, so one containing a space, or the always empty vFileName, keeps
+        ' its own position.
+        procCommand.StartInfo.Arguments = """" & Join({vAspUserID, vAspUserPw, vFileName, vGspName, vApiLoginUser, vApiLoginPw, vAuthUrl, vBaseUrl, vIrnFilePath}, """ """) & """"
         procCommand.StartInfo.CreateNoWindow = True
         procCommand.StartInfo.ErrorDialog = False
         procCommand.StartInfo.RedirectStandardError = True
@@ -110,21 +110,26 @@ Public Class ReportEInvoice
         procCommand.StartInfo.UseShellExecute = False
         procCommand.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         procCommand.Start()
+        ' The redirected output is drained, so the tool never blocks on a full pipe.
+        procCommand.BeginOutputReadLine()
+        procCommand.BeginErrorReadLine()
         ' Waits with no timeout, which blocks the form until the tool exits.
         procCommand.WaitForExit()
+        procCommand.Dispose()
 
         If Directory.Exists(vFolderPath) Then
-            ' These reads sit outside the Try, so a missing file throws to JSON_Click. That skips
-            ' every remaining ID.
-            Dim vIrn As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "Irn.txt")
-            Dim vAckNo As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "AckNo.txt")
-            Dim vAckDt As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "AckDt.txt")
-            Dim vEwbNo As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "EwbNo.txt")
-
             Dim ms As New MemoryStream
+            Dim mConnection As SqlConnection = Nothing
+            Dim MyImage As System.Drawing.Image = Nothing
 
             Try
-                Dim mConnection As SqlConnection = dataDal.GetConnection
+                ' A missing file lands in the Catch, so the remaining IDs still run.
+                Dim vIrn As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "Irn.txt")
+                Dim vAckNo As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "AckNo.txt")
+                Dim vAckDt As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "AckDt.txt")
+                Dim vEwbNo As String = My.Computer.FileSystem.ReadAllText(vFolderPath + "\" + "EwbNo.txt")
+
+                mConnection = dataDal.GetConnection
                 Dim strSQL As String = "Update acT_Entry1 Set EInv_IRN = @einvIRN," &
                                                             "EInv_QRCode = @einvQRCode," &
                                                             "EInv_AckNo = @einvAckNo," &
@@ -134,12 +139,12 @@ Public Class ReportEInvoice
 
                 Dim cmd As New SqlCommand(strSQL, mConnection)
 
-                Dim MyImage As System.Drawing.Image = System.Drawing.Image.FromFile(vFolderPath + "\" + "QR1.png")
+                MyImage = System.Drawing.Image.FromFile(vFolderPath + "\" + "QR1.png")
                 MyImage.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
 
                 With cmd
                     .Parameters.AddWithValue("einvIRN", vIrn)
-                    .Parameters.AddWithValue("einvQRCode", ms.GetBuffer())
+                    .Parameters.AddWithValue("einvQRCode", ms.ToArray())
                     .Parameters.AddWithValue("einvAckNo", vAckNo)
                     ' CDate uses the current culture. A parse failure lands in the Catch and sets
                     ' CreatedIRN to False.
@@ -148,22 +153,23 @@ Public Class ReportEInvoice
                     .Parameters.AddWithValue("einvTranID", vTranID.ToString())
                 End With
                 cmd.ExecuteNonQuery()
-                mConnection.Close()
-                MyImage.Dispose()
 
-                ' Each call overwrites CreatedIRN, so the message shown afterwards reflects the
-                ' last ID processed.
+                ' CreatedIRN tells this ID's outcome; a failed ID's number goes into NotIrnDocNo.
                 CreatedIRN = True
             Catch ex As Exception
                 MsgBox(ex.Message)
                 CreatedIRN = False
             Finally
+                If mConnection IsNot Nothing Then mConnection.Close()
+                If MyImage IsNot Nothing Then MyImage.Dispose()
                 ms.Close()
                 ms.Dispose()
             End Try
 
+        Else
+            CreatedIRN = False
         End If
-        NotIrnDocNo = NotIrnDocNo & dataDal.GetValue("Select DocNo From acT_Entry1 Where TranID =" & (vTranID), Nothing) & ","
+        If CreatedIRN = False Then NotIrnDocNo = NotIrnDocNo & dataDal.GetValue("Select DocNo From acT_Entry1 Where TranID =" & (vTranID), Nothing) & ","
 
         DeleteDirectory(vFolderPath + "\")
         ' The login details file is deleted after every ID, whatever the outcome.

@@ -38,8 +38,8 @@ Public Class ReportJsonPreview
     End Sub
 
     ''' <summary>
-    ''' Writes only when no file exists at path, leaving an existing file unchanged. Output is UTF-8
-    ''' without a byte-order mark.
+    ''' Writes only when no file exists at path, leaving an existing file unchanged and saying so.
+    ''' Output is UTF-8 without a byte-order mark.
     ''' </summary>
     Sub WriteJson(ByVal path As String, ByVal stringyFy As String)
         If My.Computer.FileSystem.FileExists(path) = False Then
@@ -47,6 +47,8 @@ Public Class ReportJsonPreview
             sw.Write(stringyFy)
             sw.Close()
             sw.Dispose()
+        Else
+            MsgBox("File already present", MsgBoxStyle.Information)
         End If
     End Sub
 End Class

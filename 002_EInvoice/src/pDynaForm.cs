@@ -123,6 +123,11 @@ namespace EInvoice
             try
             {
                 TxnRespWithObj<eInvoiceSession> xTxnRespWithObj4 =  await eInvoiceAPI.GetAuthTokenAsync(eInvSession, false);
+                if (!xTxnRespWithObj4.IsSuccess)
+                {
+                    MessageBox.Show(xTxnRespWithObj4.ErrorDetails != null ? xTxnRespWithObj4.ErrorDetails[0].ErrorMessage : xTxnRespWithObj4.TxnOutcome);
+                    return;
+                }
                 string ReqJson = System.IO.File.ReadAllText(pFilePath);
 
                 TxnRespWithObj<RespPlGenIRN> txnRespWithObj = await eInvoiceAPI.GenIRNAsync(eInvSession, ReqJson, 250);
@@ -166,11 +171,14 @@ namespace EInvoice
                     // Here it will save the QR Code to the specified path. 
                     xFileName = "QR" + fIrnFileName.Substring(2, xlen) + ".png";
                     xGenIrnResp.QrCodeImage.Save(fPath + xFileName);
-                    // Drops the image reference once it has been written to disk.
+                    // Releases the image once it has been written to disk.
+                    xGenIrnResp.QrCodeImage.Dispose();
                     xGenIrnResp.QrCodeImage = null;
                 }
-                else
+                else if (txnRespWithObj.ErrorDetails != null)
                     MessageBox.Show(txnRespWithObj.ErrorDetails[0].ErrorMessage);
+                else
+                    MessageBox.Show(txnRespWithObj.TxnOutcome);
             }
             catch (Exception ex)
             {

@@ -76,15 +76,16 @@ Public Class FrmSMS
             BulkText = ""
         End Try
 
-        ' Sends from Load, before the form is shown. Send closes the form either way.
+        ' Sends from Load, before the form is shown, so the handler is called itself: a button
+        ' that is not yet visible ignores PerformClick. Send closes the form either way.
         If BulkEmail = True Then
-            BtnSend.PerformClick()
+            Button1_Click(BtnSend, EventArgs.Empty)
         End If
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSend.Click
-        Dim message As MailMessage
-        Dim client As SmtpClient
+        Dim message As MailMessage = Nothing
+        Dim client As SmtpClient = Nothing
 
         Try
             message = New MailMessage
@@ -138,7 +139,12 @@ Public Class FrmSMS
             End If
             Me.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Me.Close()
+        Finally
+            ' Releases the attachments' files and the connection.
+            If message IsNot Nothing Then message.Dispose()
+            If client IsNot Nothing Then client.Dispose()
         End Try
     End Sub
 

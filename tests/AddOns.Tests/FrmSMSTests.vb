@@ -9,8 +9,8 @@ Public Class FrmSMSTests
     Private Const Maildir As String = "/tmp/smtp-stub/Maildir/new"
     Private ReadOnly Subject As String = "Statement " & Guid.NewGuid().ToString("N")
 
-    ''' <summary>Fills FrmSMS as FrmSMS_Load does from its '#'-separated value, then sends.</summary>
-    Private Sub Send(ByVal Value As String, ByVal Cc As String)
+    ''' <summary>Fills FrmSMS as FrmSMS_Load does from its '#'-separated value, sends, and returns the messages shown.</summary>
+    Private Function Send(ByVal Value As String, ByVal Cc As String) As List(Of String)
         Dim s() As String = Split(Value, "#")
         Using f As New FrmSMS, d As New Dialogs
             f.Show()
@@ -24,8 +24,9 @@ Public Class FrmSMSTests
             GetType(FrmSMS).GetField("mSMTP", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, CInt(s(7)))
             f.TxtCc.Text = Cc
             f.BtnSend.PerformClick()
+            Return d.Shown
         End Using
-    End Sub
+    End Function
 
     Private Function Received() As String()
         Return Directory.GetFiles(Maildir).Select(Function(m) File.ReadAllText(m)).Where(Function(m) m.Contains("Subject: " & Subject)).ToArray()
@@ -42,8 +43,9 @@ Public Class FrmSMSTests
     End Sub
 
     <Fact>
-    Public Sub Send_WithAWrongPassword_DeliversNothing()
-        Send("a@example.com#wrong#b@example.com#" & Subject & "#Text#None#localhost#2525", "")
+    Public Sub Send_WithAWrongPassword_DeliversNothingAndSaysSo()
+        Dim Shown As List(Of String) = Send("a@example.com#wrong#b@example.com#" & Subject & "#Text#None#localhost#2525", "")
         Assert.Empty(Received())
+        Assert.NotEqual("Mail has been successfully sent.", Assert.Single(Shown))
     End Sub
 End Class

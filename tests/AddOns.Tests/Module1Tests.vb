@@ -19,15 +19,16 @@ Public Class Module1Tests
     End Sub
 
     ''' <summary>An Access OLE field: the object's header, then the image file's own bytes.</summary>
-    Private Shared Function OleField(ByVal Image() As Byte) As Byte()
-        Dim Header() As Byte = System.Text.Encoding.ASCII.GetBytes(ChrW(21) & ChrW(28) & ChrW(47) & ChrW(0) & "Paint.Picture" & ChrW(0) & "Package" & ChrW(0))
+    Private Shared Function OleField(ByVal Image() As Byte, Optional ByVal ClassName As String = "Paint.Picture") As Byte()
+        Dim Header() As Byte = System.Text.Encoding.ASCII.GetBytes(ChrW(21) & ChrW(28) & ChrW(47) & ChrW(0) & ClassName & ChrW(0) & "Package" & ChrW(0))
         Return Header.Concat(Image).ToArray()
     End Function
 
     <Theory>
-    <InlineData("Png")>
-    <InlineData("Bmp")>
-    Public Sub GetImageBytesFromOLEField_ReturnsTheImageFromItsHeader(ByVal Format As String)
+    <InlineData("Png", "Paint.Picture")>
+    <InlineData("Bmp", "Paint.Picture")>
+    <InlineData("Png", "Paint+Picture")>
+    Public Sub GetImageBytesFromOLEField_ReturnsTheImageFromItsHeader(ByVal Format As String, ByVal ClassName As String)
         Dim Image() As Byte
         Using bmp As New Bitmap(40, 40), ms As New MemoryStream
             bmp.Save(ms, If(Format = "Png", ImageFormat.Png, ImageFormat.Bmp))
@@ -35,7 +36,7 @@ Public Class Module1Tests
         End Using
         ' A PNG this small is under the 300 characters searched; the field runs on after it.
         Dim Rest() As Byte = Image.Concat(New Byte(299) {}).ToArray()
-        Assert.Equal(Rest, GetImageBytesFromOLEField(OleField(Rest)))
+        Assert.Equal(Rest, GetImageBytesFromOLEField(OleField(Rest, ClassName)))
         Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() GetImageBytesFromOLEField(OleField(New Byte(299) {})))
         Assert.Equal("Unable to determine header size for the OLE Object", ex.Message)
     End Sub
@@ -66,9 +67,11 @@ Public Class ReportJsonPreviewTests
     <Fact>
     Public Sub WriteJson_WritesANewFileAndLeavesAnExistingOne()
         Dim FileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".json")
-        Using f As New ReportJsonPreview
+        Using f As New ReportJsonPreview, d As New Dialogs
             f.WriteJson(FileName, "{""a"":1}")
+            Assert.Empty(d.Shown)
             f.WriteJson(FileName, "{""b"":2}")
+            Assert.Equal({"File already present"}, d.Shown)
         End Using
         Assert.Equal("{""a"":1}", File.ReadAllText(FileName))
     End Sub
