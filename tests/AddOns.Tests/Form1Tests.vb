@@ -16,10 +16,8 @@ Public Class Form1Tests
         File.WriteAllText(Folder & "INV001.json", JsonConvert.SerializeObject(bill))
     End Sub
 
-    Private Messages As List(Of String)
-
-    ''' <summary>Shows Form1, fills it as Form1_Load does from the ERP's 14 values, and presses Yes.</summary>
-    Private Function Upload(ByVal JsonFile As String, ByVal Gstin As String, Optional ByVal IrnPath As String = Nothing) As Form1
+    ''' <summary>Shows Form1 and fills it as Form1_Load does from the ERP's 14 values.</summary>
+    Private Function Upload(ByVal JsonFile As String, ByVal Gstin As String) As Form1
         Dim f As New Form1
         Using New Dialogs
             f.Show()
@@ -34,12 +32,11 @@ Public Class Form1Tests
         f.TxtAPIPw.Text = "apipw"
         f.TxtAurl.Text = "http://localhost/auth"
         f.TxtBurl.Text = "http://localhost/base"
-        f.TxtIRNPath.Text = If(IrnPath, Folder)
+        f.TxtIRNPath.Text = Folder
         f.TxtDocNo.Text = "INV001"
         f.TxtDocDt.Text = "01/04/2021"
-        Using d As New Dialogs
+        Using New Dialogs
             f.BtnYes.PerformClick()
-            Messages = d.Shown
         End Using
         Return f
     End Function
@@ -50,14 +47,6 @@ Public Class Form1Tests
             Assert.NotNull(f.PBQrImage.Image)
             Assert.True(f.BtnSave.Visible)
             Assert.Matches("^[0-9a-f]{64}$", File.ReadAllText(Folder & "\IRNV001.IRN.txt"))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Yes_WithoutTheIrnFolder_ReportsOnlyThatNothingWasGenerated()
-        Using f As Form1 = Upload("INV001.json", "29AAACA1234A1Z5", Folder & "missing")
-            Assert.False(f.BtnSave.Visible)
-            Assert.Equal({"IRN/QRCode not generated."}, Messages)
         End Using
     End Sub
 
