@@ -84,8 +84,8 @@ Public Class FrmSMS
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSend.Click
-        Dim message As MailMessage = Nothing
-        Dim client As SmtpClient = Nothing
+        Dim message As MailMessage
+        Dim client As SmtpClient
 
         Try
             message = New MailMessage
