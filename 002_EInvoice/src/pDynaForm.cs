@@ -27,8 +27,8 @@ namespace EInvoice
 
             // The session must be filled in before GetIRN runs, because GetIRN fetches the token
             // and submits with it.
-            SetEInvSessionApiLoginParammeters(pApiSetting);
-            SetEInvSessionApiParammeters(pApiSetting);
+            SetEInvSessionApiSettings(pApiSetting);
+            SetEInvSessionApiLoginDetails(pApiSetting);
 
             // GetIRN is async void, so the constructor returns at its first await. The form closes
             // and disposes itself once the submission ends.
@@ -63,7 +63,7 @@ namespace EInvoice
             base.Dispose(disposing);
         }
 
-        private void SetEInvSessionApiLoginParammeters(ApiSetting pApiSetting)
+        private void SetEInvSessionApiSettings(ApiSetting pApiSetting)
         {
             eInvSession.eInvApiSetting.GSPName  = pApiSetting.GspName;
             eInvSession.eInvApiSetting.AspUserId = pApiSetting.AspUserID;
@@ -76,7 +76,7 @@ namespace EInvoice
             eInvSession.eInvApiSetting.EwbByIRN = "https://einvapi.charteredinfo.com/eiewb/v1.03";
         }
 
-        private void SetEInvSessionApiParammeters(ApiSetting pApiSetting)
+        private void SetEInvSessionApiLoginDetails(ApiSetting pApiSetting)
         {
             eInvSession.eInvApiLoginDetails.GSTIN = pApiSetting.GSTIN;
             eInvSession.eInvApiLoginDetails.UserName = pApiSetting.ApiLoginUser;
@@ -122,10 +122,10 @@ namespace EInvoice
             
             try
             {
-                TxnRespWithObj<eInvoiceSession> xTxnRespWithObj4 =  await eInvoiceAPI.GetAuthTokenAsync(eInvSession, false);
-                if (!xTxnRespWithObj4.IsSuccess)
+                TxnRespWithObj<eInvoiceSession> xTxnRespWithObj =  await eInvoiceAPI.GetAuthTokenAsync(eInvSession, false);
+                if (!xTxnRespWithObj.IsSuccess)
                 {
-                    MessageBox.Show(xTxnRespWithObj4.ErrorDetails != null ? xTxnRespWithObj4.ErrorDetails[0].ErrorMessage : xTxnRespWithObj4.TxnOutcome);
+                    MessageBox.Show(xTxnRespWithObj.ErrorDetails != null ? xTxnRespWithObj.ErrorDetails[0].ErrorMessage : xTxnRespWithObj.TxnOutcome);
                     return;
                 }
                 string ReqJson = System.IO.File.ReadAllText(pFilePath);
