@@ -79,11 +79,11 @@ Public Class FrmSMS
         ' Sends from Load, before the form is shown, so the handler is called itself: a button
         ' that is not yet visible ignores PerformClick. Send closes the form either way.
         If BulkEmail = True Then
-            Button1_Click(BtnSend, EventArgs.Empty)
+            BtnSend_Click(BtnSend, EventArgs.Empty)
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSend.Click
+    Private Sub BtnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSend.Click
         Dim message As MailMessage
         Dim client As SmtpClient
 
@@ -148,7 +148,7 @@ Public Class FrmSMS
         End Try
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
+    Private Sub BtnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
     End Sub
 
