@@ -141,10 +141,9 @@ Public Class Form1
     Private Sub CreateEInvoiceIRN(ByVal vAspUserID As String, ByVal vAspUserPw As String, ByVal vGspName As String, ByVal vApiLoginUser As String, ByVal vApiLoginPw As String, ByVal vAuthUrl As String, ByVal vBaseUrl As String, ByVal vIrnFilePath As String, ByVal vjsonfilename As String, ByVal vASGSTNo As String, ByVal IRNpath As String, ByVal IrnFileName As String)
         Dim QRname As String
         Dim myProcess As New Process()
-        Dim mndfld As String = "Einvoice.exe"
 
 
-        myProcess.StartInfo.FileName = mndfld
+        myProcess.StartInfo.FileName = "Einvoice.exe"
         ' Values are joined without quoting, so one containing a space reaches the tool as several
         ' arguments.
         myProcess.StartInfo.Arguments = vAspUserID + " " + vAspUserPw + " " + vASGSTNo + " " + vGspName + " " + vApiLoginUser + " " + vApiLoginPw + " " + vAuthUrl + " " + vBaseUrl + " " + vjsonfilename + " " + IRNpath + " " + IrnFileName
@@ -247,7 +246,6 @@ Public Class Form1
         EwayNo = My.Computer.FileSystem.ReadAllText(vIrnFilePath + "\" + ifile)
 
 
-        Dim MyStream As MemoryStream = New MemoryStream
         flag = False
 
 

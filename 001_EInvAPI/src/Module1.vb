@@ -39,12 +39,10 @@ Module Module1
 
         'Convert the OLEField into a string.
         Dim Str As String
-        Dim StrUTF8 As String
 
         ' The header position found in this decoded text is used as the byte offset into
         ' oleFieldBytes, so each byte must become exactly one character.
         Str = System.Text.Encoding.GetEncoding("iso-8859-1").GetString(oleFieldBytes)
-        StrUTF8 = System.Text.Encoding.UTF8.GetString(oleFieldBytes)
 
         'Examine the first 300 characters for the header. Otherwise the whole binary will be converted into string 
         'which will take a long time to search in.
@@ -149,7 +147,7 @@ Module Module1
     ''' Uses the same server-side execution and closed-connection rule as CreateFolder. Failures are
     ''' also shown in a message box before False is returned.
     ''' </summary>
-    Friend Function CopyFile(ByVal SourcePath As String, ByVal TergetPath As String, ByVal Connection As SqlConnection) As Boolean
+    Friend Function CopyFile(ByVal SourcePath As String, ByVal TargetPath As String, ByVal Connection As SqlConnection) As Boolean
         CopyFile = True
         Dim Sql As String
         Dim cmd As SqlCommand
@@ -157,7 +155,7 @@ Module Module1
         Sql &= vbCrLf & "Exec master.dbo.xp_cmdshell @Command"
         cmd = New SqlCommand(Sql, Connection)
         Try
-            cmd.Parameters.AddWithValue("@Command", "Copy """ & EscapeForCmd(SourcePath) & """  """ & EscapeForCmd(TergetPath) & """")
+            cmd.Parameters.AddWithValue("@Command", "Copy """ & EscapeForCmd(SourcePath) & """  """ & EscapeForCmd(TargetPath) & """")
             Connection.Open()
             cmd.ExecuteNonQuery()
             Connection.Close()

@@ -3,7 +3,7 @@ Imports System.Net.Mail
 Public Class FrmSMS
     Dim BulkEmail As Boolean = False
     Dim BulkText As String = ""
-    Dim mSMTP As Integer = 0
+    Dim mSMTPPort As Integer = 0
     Dim mSMTPSRVR As String = ""
 
     Private Sub FrmSMS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -53,7 +53,7 @@ Public Class FrmSMS
             TxtMessage.Text = s(4)
             LblAttach1.Text = s(5)
             mSMTPSRVR = s(6)
-            mSMTP = s(7)
+            mSMTPPort = s(7)
             ' "None" is the label's starting text and means no attachment, in any letter case.
             If (Not String.IsNullOrEmpty(LblAttach1.Text + "")) And (LblAttach1.Text.ToUpper + "" <> "NONE") Then
                 OFDAttch1.FileName = LblAttach1.Text
@@ -127,7 +127,7 @@ Public Class FrmSMS
             ' Server and port are set only from the command line, otherwise they stay empty and
             ' zero.
             client.Host = mSMTPSRVR
-            client.Port = mSMTP
+            client.Port = mSMTPPort
             client.UseDefaultCredentials = False
             client.EnableSsl = True
 

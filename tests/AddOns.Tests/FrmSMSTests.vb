@@ -21,7 +21,7 @@ Public Class FrmSMSTests
             f.TxtMessage.Text = s(4)
             f.LblAttach1.Text = s(5)
             GetType(FrmSMS).GetField("mSMTPSRVR", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, s(6))
-            GetType(FrmSMS).GetField("mSMTP", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, CInt(s(7)))
+            GetType(FrmSMS).GetField("mSMTPPort", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, CInt(s(7)))
             f.TxtCc.Text = Cc
             f.BtnSend.PerformClick()
             Return d.Shown
